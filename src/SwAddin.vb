@@ -10,7 +10,7 @@ Imports System.IO
 ''' Registered as a COM add-in under this GUID. Changing the GUID makes the add-in register as a
 ''' different add-in.
 ''' </summary>
-<SolidWorksTools.SwAddinAttribute(
+<SwAddinAttribute(
     Title:="TPicMan",
     Description:="PhotoWorks Extension", LoadAtStartup:=True)> _
 <GuidAttribute("6bd24b21-acab-440b-a192-c53e0377c90c"), _

@@ -1,0 +1,107 @@
+Imports System.Reflection
+Imports SolidWorks.Interop.sldworks
+Imports TPicMan
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers the message boxes and dialogs that open while an action runs, in turn, and records
+''' their texts (a message box's message, a dialog's title). A box or dialog with no answer left is
+''' closed with Cancel.
+''' </summary>
+Public Class Boxes
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly moAnswers As New Queue(Of Action(Of Form))
+    Private ReadOnly moSeen As New HashSet(Of Form)
+
+    Public Shared Function Run(ByVal Act As Action, ByVal ParamArray Answers() As Action(Of Form)) As List(Of String)
+        Dim oBoxes As New Boxes
+        For Each a In Answers
+            oBoxes.moAnswers.Enqueue(a)
+        Next
+        Using oTimer As New Timer With {.Interval = 50}
+            AddHandler oTimer.Tick, AddressOf oBoxes.Tick
+            oTimer.Start()
+            Act()
+        End Using
+        Return oBoxes.Texts
+    End Function
+
+    ''' <summary>An answer that closes a message box or dialog with that result.</summary>
+    Public Shared Function Press(ByVal Result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = Result
+    End Function
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse moSeen.Contains(f) Then Continue For
+            moSeen.Add(f)
+            Dim oText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Texts.Add(If(oText Is Nothing, f.Text, CStr(oText.GetValue(f))))
+            Dim oAnswer As Action(Of Form) = If(moAnswers.Count > 0, moAnswers.Dequeue(), Press(DialogResult.Cancel))
+            f.BeginInvoke(oAnswer, f)
+        Next
+    End Sub
+End Class
+
+''' <summary>
+''' The stand-in host with PhotoWorks, documents of the test's making in a folder of its own, and
+''' the add-in joined to the host the way ConnectToSW does once the licence check has passed.
+''' </summary>
+Public Class Rig
+    Public ReadOnly Host As New SldWorks
+    Public ReadOnly AddIn As New SwAddin
+    Public ReadOnly Folder As String
+
+    Public Sub New(Optional ByVal Language As String = "english", Optional ByVal Revision As String = "16.0.0", Optional ByVal PhotoWorks As Boolean = True)
+        TPicMan.My.MySettings.Default.Reset()
+        Host.Language = Language
+        Host.RevisionNumber = Revision
+        If PhotoWorks Then Host.PhotoWorks = New Global.PhotoWorks.PhotoWorks(Host)
+        Folder = Path.Combine(Path.GetTempPath(), "tpicman-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+    End Sub
+
+    ''' <summary>The folder, or a file in it, as the host reports paths: with backslashes.</summary>
+    Public Function WinPath(Optional ByVal Name As String = "") As String
+        Return Path.Combine(Folder, Name).TrimEnd("/"c).Replace("/", "\")
+    End Function
+
+    Public Function OpenPart(Optional ByVal Name As String = "Bracket.SLDPRT") As PartDoc
+        Dim oDoc As New PartDoc(Name, WinPath(Name))
+        Host.Open(oDoc)
+        Return oDoc
+    End Function
+
+    ''' <summary>What ConnectToSW does after the licence check, up to the splash screen's close.</summary>
+    Public Function Connect() As Boolean
+        Dim t As Type = GetType(SwAddin)
+        t.GetProperty("moSWApp", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(AddIn, Host)
+        t.GetField("miSWCookie", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(AddIn, 1)
+        AddIn.setLanguage()
+        If Not AddIn.GetPhotoWorksState() Then Return False
+        Dim oSplash As New frmSplashScreen
+        oSplash.Show()
+        Host.SetAddinCallbackInfo(0, AddIn, 1)
+        CommonFunctions.SWXVersionCheck(Host)
+        t.GetField("moAssembly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(AddIn, t.Assembly)
+        AddIn.CustomUI()
+        AddIn.GetModelDoc()
+        If Host.ActiveDoc IsNot Nothing Then AddIn.RefreshPathAndModelName()
+        oSplash.Close()
+        Return True
+    End Function
+
+    ''' <summary>Calls a command by the callback name that CustomUI registered, as the host does.</summary>
+    Public Sub Click(ByVal Callback As String)
+        Host.RunCommand(Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).Callback)
+    End Sub
+
+    Public Function State(ByVal Callback As String) As Integer
+        Return Host.EnableState(Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).EnableMethod)
+    End Function
+
+    Public Function LogLines() As String()
+        Return File.ReadAllLines(Path.Combine(Folder, "Bracket.csv"))
+    End Function
+End Class
