@@ -938,7 +938,7 @@ Public Class SwAddin
 
     End Function
 
-    Private Function ActiveModelDocChangeNotify() As Integer
+    Private Function ActiveModelDocChangeNotify() As Integer Handles moSWApp.ActiveModelDocChangeNotify
 
         Try
 
@@ -1051,7 +1051,7 @@ Public Class SwAddin
                     iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
                     My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
                 Else
-                    If My.Application.Culture.TwoLetterISOLanguageName = "" Then
+                    If My.Application.Culture.TwoLetterISOLanguageName <> "de" Then
                         iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
                         My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
                         iSWXPosition = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
@@ -1146,11 +1146,11 @@ Public Class SwAddin
     ''' A save can change the title and path, so the cached names and the settings derived from
     ''' them are refreshed.
     ''' </summary>
-    Private Function moSWPartDoc_FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String) As Integer
+    Private Function moSWPartDoc_FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String) As Integer Handles moSWPartDoc.FileSavePostNotify
         ActiveModelDocChangeNotify()
     End Function
 
-    Private Function moSWAssemblyDoc_FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String) As Integer
+    Private Function moSWAssemblyDoc_FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String) As Integer Handles moSWAssemblyDoc.FileSavePostNotify
         ActiveModelDocChangeNotify()
     End Function
 
