@@ -13,6 +13,7 @@ Public Class Boxes
     Public ReadOnly Texts As New List(Of String)
     Private ReadOnly moAnswers As New Queue(Of Action(Of Form))
     Private ReadOnly moSeen As New HashSet(Of Form)
+    Friend Shared Running As Boolean
 
     Public Shared Function Run(ByVal Act As Action, ByVal ParamArray Answers() As Action(Of Form)) As List(Of String)
         Dim oBoxes As New Boxes
@@ -22,7 +23,12 @@ Public Class Boxes
         Using oTimer As New Timer With {.Interval = 50}
             AddHandler oTimer.Tick, AddressOf oBoxes.Tick
             oTimer.Start()
-            Act()
+            Running = True
+            Try
+                Act()
+            Finally
+                Running = False
+            End Try
         End Using
         Return oBoxes.Texts
     End Function
@@ -30,6 +36,23 @@ Public Class Boxes
     ''' <summary>An answer that closes a message box or dialog with that result.</summary>
     Public Shared Function Press(ByVal Result As DialogResult) As Action(Of Form)
         Return Sub(f) f.DialogResult = Result
+    End Function
+
+    ''' <summary>An answer that types a file name into a file dialog and accepts it.</summary>
+    Public Shared Function ChooseFile(ByVal FileName As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim oAll As New List(Of Control)
+                   Dim oAdd As Action(Of Control) = Nothing
+                   oAdd = Sub(c)
+                              oAll.Add(c)
+                              For Each x As Control In c.Controls
+                                  oAdd(x)
+                              Next
+                          End Sub
+                   oAdd(f)
+                   oAll.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
     End Function
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
@@ -94,7 +117,12 @@ Public Class Rig
 
     ''' <summary>Calls a command by the callback name that CustomUI registered, as the host does.</summary>
     Public Sub Click(ByVal Callback As String)
-        Host.RunCommand(Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).Callback)
+        Dim sName As String = Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).Callback
+        If Boxes.Running Then
+            Host.RunCommand(sName)
+        Else
+            Assert.Empty(Boxes.Run(Sub() Host.RunCommand(sName)))
+        End If
     End Sub
 
     Public Function State(ByVal Callback As String) As Integer
@@ -103,5 +131,22 @@ Public Class Rig
 
     Public Function LogLines() As String()
         Return File.ReadAllLines(Path.Combine(Folder, "Bracket.csv"))
+    End Function
+
+    ''' <summary>
+    ''' Writes an executable file that, when opened, records its own path in the file "opened": Mono's
+    ''' Process.Start runs a file that can be run, so this shows which file the add-in opened.
+    ''' </summary>
+    Public Sub WriteOpener(ByVal FullPath As String)
+        File.WriteAllText(FullPath, "#!/bin/sh" & vbLf & "echo ""$0"" > '" & Path.Combine(Folder, "opened") & "'" & vbLf)
+        Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("chmod", "+x """ & FullPath & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    Public Function Opened() As String
+        For i As Integer = 1 To 50
+            If File.Exists(Path.Combine(Folder, "opened")) Then Return File.ReadAllText(Path.Combine(Folder, "opened")).Trim()
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
     End Function
 End Class
