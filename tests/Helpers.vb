@@ -13,6 +13,7 @@ Public Class Boxes
     Public ReadOnly Texts As New List(Of String)
     Private ReadOnly moAnswers As New Queue(Of Action(Of Form))
     Private ReadOnly moSeen As New HashSet(Of Form)
+    Private ReadOnly moSeenAt As New Dictionary(Of Form, Date)
     Friend Shared Running As Boolean
 
     Public Shared Function Run(ByVal Act As Action, ByVal ParamArray Answers() As Action(Of Form)) As List(Of String)
@@ -55,14 +56,29 @@ Public Class Boxes
                End Sub
     End Function
 
+    ''' <summary>Runs an answer; one that fails is recorded and its form closed.</summary>
+    Private Sub Answer(ByVal f As Form, ByVal oAnswer As Action(Of Form))
+        Try
+            oAnswer(f)
+        Catch ex As Exception
+            Texts.Add("answer failed: " & ex.ToString())
+            f.DialogResult = DialogResult.Cancel
+        End Try
+    End Sub
+
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse moSeen.Contains(f) Then Continue For
             moSeen.Add(f)
+            moSeenAt(f) = Date.Now
             Dim oText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Texts.Add(If(oText Is Nothing, f.Text, CStr(oText.GetValue(f))))
             Dim oAnswer As Action(Of Form) = If(moAnswers.Count > 0, moAnswers.Dequeue(), Press(DialogResult.Cancel))
-            f.BeginInvoke(oAnswer, f)
+            f.BeginInvoke(New Action(Sub() Answer(f, oAnswer)))
+        Next
+        ' A box or dialog still open long after its answer is closed, so that a test never hangs.
+        For Each f In moSeen.Where(Function(x) x.Visible).ToList()
+            If (Date.Now - moSeenAt(f)).TotalSeconds > 10 Then f.DialogResult = DialogResult.Cancel
         Next
     End Sub
 End Class
