@@ -101,6 +101,14 @@ Public Class Rig
         Directory.CreateDirectory(Folder)
     End Sub
 
+    ''' <summary>A rig connected, with the part Bracket open.</summary>
+    Public Shared Function WithPart() As Rig
+        Dim r As New Rig()
+        r.Connect()
+        r.OpenPart()
+        Return r
+    End Function
+
     ''' <summary>The folder, or a file in it, as the host reports paths: with backslashes.</summary>
     Public Function WinPath(Optional ByVal Name As String = "") As String
         Return Path.Combine(Folder, Name).TrimEnd("/"c).Replace("/", "\")

@@ -5,13 +5,6 @@ Public Class OptionsTests
 
     Private Shared ReadOnly Settings As TPicMan.My.MySettings = TPicMan.My.MySettings.Default
 
-    Private Shared Function Connected() As Rig
-        Dim r As New Rig()
-        r.Connect()
-        r.OpenPart()
-        Return r
-    End Function
-
     ''' <summary>Opens the options dialog and has Act work on it; further answers go to what it opens.</summary>
     Private Shared Function Options(ByVal r As Rig, ByVal Act As Action(Of frmPictureOptions), ByVal ParamArray Answers() As Action(Of Form)) As List(Of String)
         Return Boxes.Run(Sub() r.Click("cmdOptions"), {CType(Sub(f) Act(f), Action(Of Form))}.Concat(Answers).ToArray())
@@ -29,7 +22,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub OkChecksAndSavesTheOptions()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim sRatio As String = Nothing
         Dim oTexts = Options(r, Sub(o)
                                     o.txtPictureName.Text = "Shot"
@@ -53,7 +46,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub AddResolutionAddsItToTheLists()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim bListed As Boolean
         Dim oType As Action(Of Form) = Sub(f)
                                            Dim d As diaAddResolution = f
@@ -72,7 +65,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub PhotoWorksTabListsSavesAndLoadsTheRendererOptions()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim oPw = r.Host.PhotoWorks.PwOptions
         Dim sFile = Path.Combine(r.Folder, "look.pwxopt")
         Dim asShown() As String = Nothing
@@ -98,7 +91,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub OkRefusesAnEmptyNameOrPathAndTakesTheLogFileFromTheModel()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim bOpen As Boolean
         Assert.Equal({"Options", "Please enter a picture name."}, Options(r, Sub(o)
                                                                                  o.txtPictureName.Text = ""
@@ -127,7 +120,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub AddResolutionIgnoresTextAndAListedResolution()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim iCount As Integer = Settings.Resolution.Count
         For Each sText In {"wide", "640"}
             Dim sTyped As String = sText
@@ -144,7 +137,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub ALoadedFileInTheOldLayoutIsRemapped()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim oPw = r.Host.PhotoWorks.PwOptions
         Dim sNew = Path.Combine(r.Folder, "new.pwxopt"), sOld = Path.Combine(r.Folder, "old.pwxopt")
         Options(r, Sub(o)
@@ -167,7 +160,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub ABrokenOrShortFileIsNotFullyApplied()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Dim oPw = r.Host.PhotoWorks.PwOptions
         Dim sBroken = Path.Combine(r.Folder, "broken.pwxopt"), sShort = Path.Combine(r.Folder, "short.pwxopt")
         File.WriteAllLines(sBroken, {"Version:2.0.0.0", "18;2.0.0.0", "no separator"})
@@ -189,7 +182,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub TheOptionsListShowsReadableValues()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         With r.Host.PhotoWorks.PwOptions
             .EnableCaustic = True
             .AntiAliasingQuality = PhotoWorks.PW_AntiAlias.PW_ANTIALIAS_OFF

@@ -7,20 +7,13 @@ Public Class RenderTests
     Private Const Finished As String = "The render has finished. Duration: 00:00:00"
     Private Const Failed As String = "The render did not finish."
 
-    Private Shared Function Connected() As Rig
-        Dim r As New Rig()
-        r.Connect()
-        r.OpenPart()
-        Return r
-    End Function
-
     Private Shared Function Pictures(ByVal r As Rig) As String()
         Return Directory.GetFiles(r.Folder, "*.*").Select(Function(f) Path.GetFileName(f)).Where(Function(f) Not f.EndsWith(".csv")).OrderBy(Function(f) f).ToArray()
     End Function
 
     <Fact>
     Public Sub RenderToScreenLogsARowAndReportsTheDuration()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Assert.Equal({Finished}, Boxes.Run(Sub() r.Click("cmdRenderToScreen")))
         Dim asLog = r.LogLines()
         Assert.Equal(2, asLog.Length)
@@ -35,7 +28,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub RenderToFileWritesThePictureAndLogsIt()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Assert.Equal({Finished}, Boxes.Run(Sub() r.Click("cmdRendertoFile")))
         Dim sName = Pictures(r).Single()
         Assert.Matches("^Bracket_\d{8}_\d{6}\.jpg$", sName)
@@ -50,7 +43,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub ShowLastPictureOpensIt()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         r.WriteOpener(Path.Combine(r.Folder, "Last.png"))
         Settings.LastPicturePath = r.WinPath("Last.png")
         Assert.Empty(Boxes.Run(Sub() r.Click("cmdShowLastPicture")))
@@ -62,7 +55,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub PictureNameOptions()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Settings.RenderFileFormat = ".PNG"
         For i As Integer = 0 To 2
             Settings.PictureNameOption = i
@@ -77,7 +70,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub RenderToFileStopsOnAMissingSetting()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Settings.RenderFileFormat = ".gif"
         Assert.Equal({"This picture format is not supported."}, Boxes.Run(Sub() r.Click("cmdRendertoFile")))
         Settings.Reset()
@@ -93,7 +86,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub AnExistingPictureIsKeptWithOverwriteOff()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Settings.PictureNameOption = 0
         File.WriteAllText(Path.Combine(r.Folder, "Bracket.jpg"), "old")
 
@@ -122,7 +115,7 @@ Public Class RenderTests
 
     <Fact>
     Public Sub AnExistingLogGetsARowOnlyAndAForeignOneANewHeader()
-        Dim r = Connected()
+        Dim r = Rig.WithPart()
         Boxes.Run(Sub() r.Click("cmdRenderToScreen"))
         Boxes.Run(Sub() r.Click("cmdRenderToScreen"))
         Assert.Equal(3, r.LogLines().Length)

@@ -56,7 +56,7 @@ Namespace PhotoWorks
         ''' answers False.
         ''' </summary>
         Public Function RenderToFile(ByVal Overwrite As Boolean) As Boolean
-            If moHost.ActiveDoc Is Nothing Or (File.Exists(RenderFileName) And Not Overwrite) Then Return False
+            If File.Exists(RenderFileName) And Not Overwrite Then Return False
             Dim iWidth As Integer = CInt(RenderFileWidth), iHeight As Integer = CInt(RenderFileHeight)
             Using oFile As New FileStream(RenderFileName, FileMode.Create)
                 If RenderFileFormat = PW_RenderFileFormat.PW_RenderFileFormat_TGA Then
