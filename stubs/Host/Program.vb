@@ -157,7 +157,7 @@ Public Class MainForm
         Try
             moHost.RunCommand(sCallback)
         Catch ex As TargetInvocationException
-            MsgBox(ex.InnerException.ToString(), MsgBoxStyle.Critical)
+            MsgBox(ex.InnerException.Message, MsgBoxStyle.Critical)
         End Try
         ShowDocument()
         UpdateStates(moToolbar.Items)
@@ -193,7 +193,7 @@ Public Class MainForm
     ''' <summary>The Help entries the add-ins put into this menu for the active document's type.</summary>
     Private Sub FillHelpMenu(ByVal sender As Object, ByVal e As EventArgs)
         moHelpMenu.DropDownItems.Clear()
-        Dim iType As Integer = If(moHost.ActiveDoc Is Nothing, 0, moHost.ActiveDoc.GetType())
+        Dim iType As Integer = If(moHost.ActiveDoc Is Nothing, 0, CType(moHost.ActiveDoc, ModelDoc2).GetType())
         For Each oHelp As MenuEntry In moHost.HelpEntries.Where(Function(h) h.DocumentType = iType And h.Menu = moHelpMenu.Text)
             Dim sCallback As String = oHelp.Callback
             Dim oEntry As New ToolStripMenuItem(oHelp.Name, Nothing, Sub() RunCommand(sCallback)) With {.Tag = oHelp.EnableMethod}
