@@ -117,7 +117,8 @@ Public Class RenderTests
     Public Sub AnExistingLogGetsARowOnlyAndAForeignOneANewHeader()
         Dim r = Rig.WithPart()
         Boxes.Run(Sub() r.Click("cmdRenderToScreen"))
-        Boxes.Run(Sub() r.Click("cmdRenderToScreen"))
+        Settings.ShowProgressBar = False
+        Assert.Equal({Finished}, Boxes.Run(Sub() r.Click("cmdRenderToScreen")))
         Assert.Equal(3, r.LogLines().Length)
 
         File.WriteAllText(Path.Combine(r.Folder, "Bracket.csv"), "not a render log" & vbCrLf, Text.Encoding.Unicode)
