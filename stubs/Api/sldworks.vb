@@ -192,12 +192,13 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
     End Class
 
-    Public Class PartDoc
+    ''' <summary>A part or assembly: its save raises FileSavePostNotify.</summary>
+    Public MustInherit Class ModelDocWithSaveNotify
         Inherits ModelDoc2
         Public Event FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String)
 
-        Public Sub New(ByVal Title As String, ByVal PathName As String)
-            MyBase.New(swDocumentTypes_e.swDocPART, Title, PathName)
+        Protected Sub New(ByVal DocType As swDocumentTypes_e, ByVal Title As String, ByVal PathName As String)
+            MyBase.New(DocType, Title, PathName)
         End Sub
 
         Public Overrides Sub Save(ByVal PathName As String)
@@ -206,17 +207,19 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
     End Class
 
+    Public Class PartDoc
+        Inherits ModelDocWithSaveNotify
+
+        Public Sub New(ByVal Title As String, ByVal PathName As String)
+            MyBase.New(swDocumentTypes_e.swDocPART, Title, PathName)
+        End Sub
+    End Class
+
     Public Class AssemblyDoc
-        Inherits ModelDoc2
-        Public Event FileSavePostNotify(ByVal saveType As Integer, ByVal FileName As String)
+        Inherits ModelDocWithSaveNotify
 
         Public Sub New(ByVal Title As String, ByVal PathName As String)
             MyBase.New(swDocumentTypes_e.swDocASSEMBLY, Title, PathName)
-        End Sub
-
-        Public Overrides Sub Save(ByVal PathName As String)
-            MyBase.Save(PathName)
-            RaiseEvent FileSavePostNotify(0, GetPathName())
         End Sub
     End Class
 
