@@ -12,7 +12,6 @@ Imports TPicMan
 Public Class Boxes
     Public ReadOnly Texts As New List(Of String)
     Private ReadOnly moAnswers As New Queue(Of Action(Of Form))
-    Private ReadOnly moSeen As New HashSet(Of Form)
     Private ReadOnly moSeenAt As New Dictionary(Of Form, Date)
     Friend Shared Running As Boolean
 
@@ -68,8 +67,7 @@ Public Class Boxes
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse moSeen.Contains(f) Then Continue For
-            moSeen.Add(f)
+            If Not f.Modal OrElse Not f.Visible OrElse moSeenAt.ContainsKey(f) Then Continue For
             moSeenAt(f) = Date.Now
             Dim oText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Texts.Add(If(oText Is Nothing, f.Text, CStr(oText.GetValue(f))))
@@ -77,7 +75,7 @@ Public Class Boxes
             f.BeginInvoke(New Action(Sub() Answer(f, oAnswer)))
         Next
         ' A box or dialog still open long after its answer is closed, so that a test never hangs.
-        For Each f In moSeen.Where(Function(x) x.Visible).ToList()
+        For Each f In moSeenAt.Keys.Where(Function(x) x.Visible).ToList()
             If (Date.Now - moSeenAt(f)).TotalSeconds > 10 Then f.DialogResult = DialogResult.Cancel
         Next
     End Sub
@@ -141,7 +139,7 @@ Public Class Rig
 
     ''' <summary>Calls a command by the callback name that CustomUI registered, as the host does.</summary>
     Public Sub Click(ByVal Callback As String)
-        Dim sName As String = Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).Callback
+        Dim sName As String = Item(Callback).Callback
         If Boxes.Running Then
             Host.RunCommand(sName)
         Else
@@ -150,7 +148,12 @@ Public Class Rig
     End Sub
 
     Public Function State(ByVal Callback As String) As Integer
-        Return Host.EnableState(Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback).EnableMethod)
+        Return Host.EnableState(Item(Callback).EnableMethod)
+    End Function
+
+    ''' <summary>The item that CustomUI registered with that callback.</summary>
+    Private Function Item(ByVal Callback As String) As CommandItem
+        Return Host.CommandManager.Groups(0).Items.First(Function(i) i.Callback = Callback)
     End Function
 
     Public Function LogLines() As String()
