@@ -335,6 +335,15 @@ Namespace SolidWorks.Interop.sldworks
             Active = True
             Return True
         End Function
+
+        ''' <summary>
+        ''' The host's own part: whether the group shows while a document of that swDocumentTypes_e
+        ''' value is active, by its swDocTemplateTypes_e flag in ShowInDocumentType (always with none).
+        ''' </summary>
+        Public Function ShowsIn(ByVal DocType As Integer) As Boolean
+            If DocType = swDocumentTypes_e.swDocNONE Then Return True
+            Return (ShowInDocumentType And (1 << (DocType - 1))) <> 0
+        End Function
     End Class
 
     Public Class CommandItem

@@ -9,6 +9,14 @@ Namespace SolidWorks.Interop.swconst
         swDocDRAWING = 3
     End Enum
 
+    ''' <summary>Flags: the document types a command group shows in.</summary>
+    Public Enum swDocTemplateTypes_e
+        swDocTemplateTypeNONE = 0
+        swDocTemplateTypePART = 1
+        swDocTemplateTypeASSEMBLY = 2
+        swDocTemplateTypeDRAWING = 4
+    End Enum
+
     Public Enum swCommandItemType_e
         swMenuItem = 1
         swToolbarItem = 2

@@ -45,6 +45,7 @@ Public Class MainForm
     Private ReadOnly moHelpMenu As New ToolStripMenuItem
     Private moAddinType As Type
     Private moAddinItem As ToolStripMenuItem
+    Private ReadOnly moGroupMenus As New Dictionary(Of ToolStripMenuItem, CommandGroup)
     Private moAddin As SwAddin
     Private mbLoadAtStartup As Boolean
     Private msTitle As String
@@ -140,7 +141,9 @@ Public Class MainForm
                 If oGroup.HasToolbar And oItem.InToolbar Then moToolbar.Items.Add(CommandEntry(oItem, New ToolStripButton(oItem.Name)))
             Next
             If oGroup.HasMenu Then moMenu.Items.Insert(moMenu.Items.IndexOf(moWindowMenu), oGroupMenu)
+            moGroupMenus(oGroupMenu) = oGroup
         Next
+        ShowDocument()
         UpdateStates(moToolbar.Items)
     End Sub
 
@@ -216,9 +219,16 @@ Public Class MainForm
         ShowDocument()
     End Sub
 
-    ''' <summary>The active document's window takes its place and size from its frame values.</summary>
+    ''' <summary>
+    ''' The active document's window takes its place and size from its frame values; the command
+    ''' groups' menus, and the toolbar that holds their buttons, show for its type as the groups ask.
+    ''' </summary>
     Private Sub ShowDocument()
         Dim oDoc As ModelDoc2 = moHost.ActiveDoc
+        For Each oGroup In moGroupMenus
+            oGroup.Key.Visible = oGroup.Value.ShowsIn(oDoc.GetType())
+        Next
+        moToolbar.Visible = moGroupMenus.Values.All(Function(g) g.ShowsIn(oDoc.GetType()))
         With oDoc.ActiveView
             moDocWindow.SetBounds(.FrameLeft, .FrameTop, .FrameWidth, .FrameHeight)
             moFeatureManager.Width = oDoc.GetFeatureManagerWidth()
