@@ -253,7 +253,7 @@ Public Class SwAddin
         moCmdGroup.SmallIconList = sIconMenuToolbar
         ' Drawings are included, so the buttons show there too; the enable functions then
         ' return 0 for them.
-        moCmdGroup.ShowInDocumentType = swDocumentTypes_e.swDocASSEMBLY + swDocumentTypes_e.swDocDRAWING + swDocumentTypes_e.swDocPART
+        moCmdGroup.ShowInDocumentType = swDocTemplateTypes_e.swDocTemplateTypeASSEMBLY + swDocTemplateTypes_e.swDocTemplateTypeDRAWING + swDocTemplateTypes_e.swDocTemplateTypePART
 
         Dim sCmdName As String
         Dim sCmdTooltip As String

@@ -15,6 +15,7 @@ Public Class ConnectTests
 
         Dim g = r.Host.CommandManager.Groups.Single()
         Assert.True(g.Active And g.HasMenu And g.HasToolbar)
+        Assert.True(g.ShowsIn(1) And g.ShowsIn(2) And g.ShowsIn(3))
         Assert.Equal(New String() {"cmdPreview", "cmdPreviewToDocWindow", "cmdRenderToScreen", "cmdRendertoFile", Nothing, "cmdShowLastPicture", Nothing, "cmdOptions", "cmdAbout"}, g.Items.Select(Function(i) i.Callback))
         Assert.Equal("Render to file", g.Items(3).Name)
         Assert.False(g.Items.Last().InToolbar)
