@@ -582,6 +582,7 @@ Public Class SwAddin
 
     Sub cmdPreviewToDocWindow()
         Dim l As Integer
+        If moSwModel Is Nothing Then Exit Sub
         Dim ldoctype As Long = moSwModel.GetType
         For l = 0 To UBound(mavWindowSizes)
             If mavWindowSizes(l, ldoctype, 0) = msModelName Then
@@ -608,6 +609,7 @@ Public Class SwAddin
     Sub cmdRenderToScreen()
 
         Dim bReturnValue As Boolean
+        If moSwModel Is Nothing Then Exit Sub
         Dim iFwidth As Long = moSwModel.GetFeatureManagerWidth
         Dim iFweiteBreite As Long = moSwModel.ActiveView.FrameWidth
         Dim iFweiteHoehe As Long = moSwModel.ActiveView.FrameHeight

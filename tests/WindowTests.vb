@@ -38,6 +38,15 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub WithNoDocumentRenderToScreenAndBackToTheWindowDoNotFail()
+        Dim r As New Rig()
+        r.Connect()
+        Assert.Equal({1, 1}, {r.State("cmdRenderToScreen"), r.State("cmdPreviewToDocWindow")})
+        r.Click("cmdRenderToScreen")
+        r.Click("cmdPreviewToDocWindow")
+    End Sub
+
+    <Fact>
     Public Sub EnableStatesForAPart()
         Dim r As New Rig()
         r.Connect()
