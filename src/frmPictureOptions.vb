@@ -146,7 +146,7 @@ Public Class frmPictureOptions
         ' diaSaveFile is shared with cmdSavePWOptions_Click, which sets its own filter, so the
         ' filter is set again on every use.
         diaSaveFile.Filter = "CSV Files (*.csv)|*.csv"
-        diaSaveFile.ShowDialog()
+        If diaSaveFile.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         sLogFile = diaSaveFile.FileName
         If sLogFile <> "" Then
             lblLogFileUserDefined.Text = sLogFile

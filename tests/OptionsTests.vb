@@ -119,6 +119,21 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub CancellingTheLogFileDialogKeepsTheLogFile()
+        Dim r = Rig.WithPart()
+        Dim sShown As String = Nothing
+        Options(r, Sub(o)
+                       PhotoWorksTab(o).cmdSavePWOptions.PerformClick()
+                       o.tabs.SelectedTab = o.tabAddinProperties
+                       o.rbtLogFileUserDefined.Checked = True
+                       o.cmdLogFileUserDefinedOpen.PerformClick()
+                       sShown = o.lblLogFileUserDefined.Text
+                       o.cmdCancel.PerformClick()
+                   End Sub, Boxes.ChooseFile(Path.Combine(r.Folder, "look.pwxopt")))
+        Assert.Equal({r.WinPath("Bracket.csv"), r.WinPath("Bracket.csv")}, {sShown, Settings.LogFilePathAndName})
+    End Sub
+
+    <Fact>
     Public Sub AddResolutionIgnoresTextAndAListedResolution()
         Dim r = Rig.WithPart()
         Dim iCount As Integer = Settings.Resolution.Count
