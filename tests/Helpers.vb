@@ -69,6 +69,8 @@ Public Class Boxes
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse moSeenAt.ContainsKey(f) Then Continue For
             moSeenAt(f) = Date.Now
+            ' A file dialog shows the same form at its next use, so a form is forgotten when it hides.
+            AddHandler f.VisibleChanged, Sub() If Not f.Visible Then moSeenAt.Remove(f)
             Dim oText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Texts.Add(If(oText Is Nothing, f.Text, CStr(oText.GetValue(f))))
             Dim oAnswer As Action(Of Form) = If(moAnswers.Count > 0, moAnswers.Dequeue(), Press(DialogResult.Cancel))
