@@ -1047,13 +1047,13 @@ Public Class SwAddin
                 sHelpFileString = oHelpFile.ReadToEnd
                 oHelpFile.Close()
                 'Version with "SolidWorksX" required because version without is always able to be searched in version with
-                If My.Application.Culture.TwoLetterISOLanguageName = "de" Then
+                If My.Resources.LanguageRes.Culture.TwoLetterISOLanguageName = "de" Then
                     iSWXPosition = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
                     My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("")
                     iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
                     My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
                 Else
-                    If My.Application.Culture.TwoLetterISOLanguageName <> "de" Then
+                    If My.Resources.LanguageRes.Culture.TwoLetterISOLanguageName <> "de" Then
                         iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
                         My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
                         iSWXPosition = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)

@@ -143,6 +143,14 @@ Public Class RenderTests
         Dim asLog = r.LogLines()
         Assert.Equal(3, asLog.Length)
         Assert.StartsWith("Bracket" & vbTab, asLog(2))
+
+        ' And one begun in English by a German host, whose messages stay German.
+        File.Delete(Path.Combine(r.Folder, "Bracket.csv"))
+        Boxes.Run(Sub() r.Click("cmdRenderToScreen"))
+        r.Host.Language = "german"
+        r.AddIn.setLanguage()
+        Assert.Equal({"Das Rendern ist fertig. Dauer: 00:00:00"}, Boxes.Run(Sub() r.Click("cmdRenderToScreen")))
+        Assert.Equal(3, r.LogLines().Length)
     End Sub
 
 End Class
