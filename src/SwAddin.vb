@@ -133,8 +133,11 @@ Public Class SwAddin
         End If
 
         ' Carries over user settings saved by an earlier build of the add-in before any
-        ' command reads them.
-        My.Settings.Upgrade()
+        ' command reads them, once: later starts keep the settings of this build.
+        If My.Settings.UpgradeRequired Then
+            My.Settings.Upgrade()
+            My.Settings.UpgradeRequired = False
+        End If
 
         ' Keeps the splash screen visible for 2.5 s. The host UI thread is blocked for that
         ' time.
