@@ -130,6 +130,9 @@ Public Class SwAddin
         'get values for selected model
         If Not moSwModel Is Nothing Then
             RefreshPathAndModelName()
+            ' A save of the document that is active now also refreshes them.
+            If moSwModel.GetType = swDocumentTypes_e.swDocPART Then moSWPartDoc = moSwModel
+            If moSwModel.GetType = swDocumentTypes_e.swDocASSEMBLY Then moSWAssemblyDoc = moSwModel
         End If
 
         ' Carries over user settings saved by an earlier build of the add-in before any
