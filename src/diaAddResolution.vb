@@ -6,9 +6,9 @@ Public Class diaAddResolution
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
 
-        DialogResult = DialogResult.OK
-
         If IsNumeric(txtAddResolution.Text) Then
+
+            DialogResult = DialogResult.OK
 
             Dim strResolution As Long = CLng(txtAddResolution.Text)
 

@@ -145,6 +145,7 @@ Public Class OptionsTests
                        End Sub, Sub(f)
                                     CType(f, diaAddResolution).txtAddResolution.Text = sTyped
                                     CType(f, diaAddResolution).OK_Button.PerformClick()
+                                    If f.DialogResult <> DialogResult.OK Then CType(f, diaAddResolution).Cancel_Button.PerformClick()
                                 End Sub)
         Next
         Assert.Equal(iCount, Settings.Resolution.Count)
