@@ -873,7 +873,7 @@ Public Class SwAddin
         ' and slot 0 is overwritten.
         For l = 0 To UBound(mavWindowSizes)
             If mavWindowSizes(l, iDocType, 0) = msModelName Then
-                mavWindowSizes(l, iDocType, 0) = msModelNameNoExt
+                mavWindowSizes(l, iDocType, 0) = msModelName
                 mavWindowSizes(l, iDocType, 1) = moSwModel.GetFeatureManagerWidth
                 mavWindowSizes(l, iDocType, 2) = moSwModel.ActiveView.FrameState
                 mavWindowSizes(l, iDocType, 3) = moSwModel.ActiveView.FrameLeft
