@@ -659,9 +659,9 @@ Public Class SwAddin
             If My.Settings.LogForRender2Screen = True Then
                 sLogPath = My.Settings.LogFilePathAndName
                 bReturnValue = WriteLog(sLogPath, sRenderDauer, idrawingwidth, idrawingheight, False, vStartZeit)
-                If My.Settings.ShowRenderFinishMSG = True Then
-                    MsgBox(My.Resources.LanguageRes.RenderFinishGood + " " + sRenderDauer)
-                End If
+            End If
+            If My.Settings.ShowRenderFinishMSG = True Then
+                MsgBox(My.Resources.LanguageRes.RenderFinishGood + " " + sRenderDauer)
             End If
         Else
             MsgBox(My.Resources.LanguageRes.RenderFinishBad)
