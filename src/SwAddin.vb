@@ -1113,25 +1113,25 @@ Public Class SwAddin
                 sFromPhotoworksAttributes = sFromPhotoworksAttributes + vbTab & mavPWOptValues(lHeadersFilled)
 
             Next lHeadersFilled
-            Dim myLogWrite As StreamWriter
-            ' Opened in append mode with Unicode encoding, so existing rows are kept.
-            myLogWrite = New StreamWriter(sLogPathAndFile, True, System.Text.Encoding.Unicode)
+            ' Opened in append mode with Unicode encoding, so existing rows are kept, and closed
+            ' even when a write fails, so that a retry can open it again.
+            Using myLogWrite As New StreamWriter(sLogPathAndFile, True, System.Text.Encoding.Unicode)
 
-            If bExistsError = False Then
-                'file does not exist
-                myLogWrite.WriteLine(sHeader)
-
-            Else
-                If bSwPositionDone = True Then
-                    myLogWrite.WriteLine("")
-                    myLogWrite.WriteLine("")
+                If bExistsError = False Then
+                    'file does not exist
                     myLogWrite.WriteLine(sHeader)
-                End If
-            End If
-            ' Write the data
-            myLogWrite.WriteLine(sFromPhotoworksAttributes)
 
-            myLogWrite.Close()
+                Else
+                    If bSwPositionDone = True Then
+                        myLogWrite.WriteLine("")
+                        myLogWrite.WriteLine("")
+                        myLogWrite.WriteLine(sHeader)
+                    End If
+                End If
+                ' Write the data
+                myLogWrite.WriteLine(sFromPhotoworksAttributes)
+
+            End Using
 
         Catch Exceptionvar As Exception
             MsgBox(Exceptionvar.Message)
