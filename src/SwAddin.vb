@@ -823,6 +823,8 @@ Public Class SwAddin
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            processLastPicture.Dispose()
         End Try
     End Sub
 
