@@ -2,7 +2,6 @@ Imports SolidWorks.Interop.sldworks
 Imports SolidWorks.Interop.swpublished
 Imports PhotoWorks
 Imports System.IO
-Imports PViews = System.Windows.Forms
 ''' <summary>
 ''' Options dialog for the add-in. Picture, log and message settings go to My.Settings. The
 ''' PhotoWorks tab reads the renderer options of the open model into a grid, saves them to a text
@@ -694,11 +693,11 @@ Public Class frmPictureOptions
             DataGridView1.RowHeadersVisible = False
             DataGridView1.ReadOnly = True
             DataGridView1.AllowUserToAddRows = False
-            DataGridView1.AutoSizeColumnsMode = PViews.DataGridViewAutoSizeColumnsMode.Fill
+            DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
 
             ' make account of both - 1 because the first row is empty
-            Dim dCellName As PViews.DataGridViewTextBoxCell
-            Dim dCellValue As PViews.DataGridViewTextBoxCell
+            Dim dCellName As DataGridViewTextBoxCell
+            Dim dCellValue As DataGridViewTextBoxCell
             Dim sCellName As String
             Dim vCellValue As Object
 
@@ -707,11 +706,11 @@ Public Class frmPictureOptions
             For iRows = 1 To UBound(masPWOptNames)
                 'pick up the next element of the lists
                 sCellName = masPWOptNames(iRows)
-                dCellName = New PViews.DataGridViewTextBoxCell
+                dCellName = New DataGridViewTextBoxCell
                 dCellName.Value = sCellName
 
                 vCellValue = avPwOptValues(iRows)
-                dCellValue = New PViews.DataGridViewTextBoxCell
+                dCellValue = New DataGridViewTextBoxCell
                 dCellValue.Value = vCellValue
 
                 ' If it is a seperation line, change the color to highlight it
