@@ -210,8 +210,8 @@ Public Class SwAddin
         ' help entry that was added is removed.
         sMenuName = My.Application.Info.ProductName + " " + My.Resources.LanguageRes.cmdHelpAdd_Text
         For iCount = 0 To 3
-            Dim sDocTypeName As String = moSWApp.GetLocalizedMenuName(6)
-            Dim bResult As Boolean = moSWApp.RemoveMenu(iCount, sMenuName + "@" + sDocTypeName, "")
+            Dim sParentMenuName As String = moSWApp.GetLocalizedMenuName(6)
+            moSWApp.RemoveMenu(iCount, sMenuName + "@" + sParentMenuName, "")
         Next
 
     End Sub
@@ -219,7 +219,7 @@ Public Class SwAddin
     Sub CustomUI()
 
         Dim sAddinName As String = My.Application.Info.AssemblyName
-        Dim sMenuIconSet As String
+        Dim sLargeIconList As String
 
         '********************************************************************************************
         '   Create Add-in Menu
@@ -227,36 +227,36 @@ Public Class SwAddin
         Dim sCmdGroupName As String = My.Resources.LanguageRes.RootMenu_Name
         Dim sCmdGroupToolTip As String = My.Resources.LanguageRes.RootMenu_ToolTip
         Dim sCmdGroupHint As String = My.Resources.LanguageRes.RootMenu_Hint
-        Dim iCmdGroupIconList As Integer = 6
+        Dim iCmdGroupPosition As Integer = 6
 
         moCmdMan = moSWApp.GetCommandManager(miSWCookie)
-        moCmdGroup = moCmdMan.CreateCommandGroup(1, sCmdGroupName, sCmdGroupToolTip, sCmdGroupHint, iCmdGroupIconList)
+        moCmdGroup = moCmdMan.CreateCommandGroup(1, sCmdGroupName, sCmdGroupToolTip, sCmdGroupHint, iCmdGroupPosition)
 
         'Menu Icons
-        Dim iCmdIcon As Integer = 15
-        Dim sIconMenuToolbar As String
+        Dim iLastPlainIconsRevision As Integer = 15
+        Dim sSmallIconList As String
 
         'get the revision number to check if
         '20 X 20 bmp are neccessary
         Dim sRevisionNumber As String = moSWApp.RevisionNumber
-        Dim ihasLargeIcon As Integer
+        Dim iMajorRevision As Integer
         If Not sRevisionNumber Is Nothing Then
             ' Takes the first two characters of the revision, for example "16.0.0" gives 16,
             ' which is above 15 and selects the transparent icons; "15.3.0" gives 15 and
             ' selects the plain set. With no revision the value stays 0.
-            ihasLargeIcon = CInt(Val(Left(sRevisionNumber, 2)))
+            iMajorRevision = CInt(Val(Left(sRevisionNumber, 2)))
         End If
 
-        If ihasLargeIcon > iCmdIcon Then
-            sMenuIconSet = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemLarge_Tranzparenz.bmp", moAssembly)
-            sIconMenuToolbar = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemSmall_Transparenz.bmp", moAssembly)
+        If iMajorRevision > iLastPlainIconsRevision Then
+            sLargeIconList = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemLarge_Tranzparenz.bmp", moAssembly)
+            sSmallIconList = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemSmall_Transparenz.bmp", moAssembly)
         Else
-            sMenuIconSet = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemLarge.bmp", moAssembly)
-            sIconMenuToolbar = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemSmall.bmp", moAssembly)
+            sLargeIconList = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemLarge.bmp", moAssembly)
+            sSmallIconList = moBmp.CreateFileFromResourceBitmap(sAddinName + ".MenuItemSmall.bmp", moAssembly)
         End If
 
-        moCmdGroup.LargeIconList = sMenuIconSet
-        moCmdGroup.SmallIconList = sIconMenuToolbar
+        moCmdGroup.LargeIconList = sLargeIconList
+        moCmdGroup.SmallIconList = sSmallIconList
         ' Drawings are included, so the buttons show there too; the enable functions then
         ' return 0 for them.
         moCmdGroup.ShowInDocumentType = swDocTemplateTypes_e.swDocTemplateTypeASSEMBLY + swDocTemplateTypes_e.swDocTemplateTypeDRAWING + swDocTemplateTypes_e.swDocTemplateTypePART
@@ -264,138 +264,136 @@ Public Class SwAddin
         Dim sCmdName As String
         Dim sCmdTooltip As String
         Dim sCmdHint As String
-        Dim sCmdIconList As String
+        Dim sCmdEnableMethod As String
 
-        Dim iCmdIconList As Integer
-        Dim iCmdStyle As Integer
+        Dim iCmdPosition As Integer
+        Dim iCmdUserID As Integer
         Dim sCmdCallback As String
 
-        Dim iCmdID As Integer
-        Dim lCmdIndex As Long
+        Dim iCmdImageIndex As Integer
+        Dim iCmdMenuTBOption As Integer
 
-        Dim iCmdHasMenu As Integer
-
-        iCmdHasMenu = swCommandItemType_e.swMenuItem + swCommandItemType_e.swToolbarItem
+        iCmdMenuTBOption = swCommandItemType_e.swMenuItem + swCommandItemType_e.swToolbarItem
 
         ' Callback and enable-state names are looked up by name on this object. Renaming
         ' cmdPreview or ButtonStatePreview without renaming the string breaks the button.
         sCmdCallback = "cmdPreview"
         'Toolbar change name and hint in the LanguageRes databaase
-        sCmdIconList = "ButtonStatePreview"
+        sCmdEnableMethod = "ButtonStatePreview"
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdPreview_Name
         sCmdHint = My.Resources.LanguageRes.cmdPreview_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdPreview_ToolTip
 
-        ' Icon list indexes are positions in the bitmap strip. The spacers use indexes 4 and
-        ' 6, so the icons run 0 to 8 while the command IDs run 0 to 6.
-        iCmdIconList = 0
-        iCmdID = 0
-        iCmdStyle = 101
+        ' Positions order the items in the menu and toolbar. The spacers take positions 4 and
+        ' 6, so the positions run 0 to 8 while the image indexes in the bitmap strip run 0 to 6.
+        iCmdPosition = 0
+        iCmdImageIndex = 0
+        iCmdUserID = 101
 
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
         '-------------------------------
         ' Preview back to document window
         '------------------------------------
         sCmdCallback = "cmdPreviewToDocWindow"
         'Toolbar change name and hint in the LanguageRes databaase
-        sCmdIconList = "ButtonStatePreviewToDocWindow"
+        sCmdEnableMethod = "ButtonStatePreviewToDocWindow"
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdPreviewToDocWindow_Name
         sCmdHint = My.Resources.LanguageRes.cmdPreviewToDocWindow_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdPreviewToDocWindow_ToolTip
 
-        iCmdIconList = 1
-        iCmdID = 1
-        iCmdStyle = 102
+        iCmdPosition = 1
+        iCmdImageIndex = 1
+        iCmdUserID = 102
 
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
         ' Render To Screen
         sCmdCallback = "cmdRenderToScreen"
-        sCmdIconList = "ButtonState"
+        sCmdEnableMethod = "ButtonState"
         'Toolbar change name and hint in the LanguageRes databaase
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdRenderToScreen_Name
         sCmdHint = My.Resources.LanguageRes.cmdRenderToScreen_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdRenderToScreen_ToolTip
 
-        iCmdIconList = 2
-        iCmdID = 2
-        iCmdStyle = 103
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        iCmdPosition = 2
+        iCmdImageIndex = 2
+        iCmdUserID = 103
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
         'RenderToFile
         sCmdCallback = "cmdRendertoFile"
-        sCmdIconList = "ButtonState"
+        sCmdEnableMethod = "ButtonState"
         'Toolbar change name and hint in the LanguageRes databaase
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdRendertoFile_Name
         sCmdHint = My.Resources.LanguageRes.cmdRendertoFile_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdRendertoFile_ToolTip
 
-        iCmdIconList = 3
-        iCmdID = 3
-        iCmdStyle = 104
+        iCmdPosition = 3
+        iCmdImageIndex = 3
+        iCmdUserID = 104
 
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
         ' Spacer
-        iCmdIconList = 4
-        lCmdIndex = moCmdGroup.AddSpacer2(iCmdIconList, iCmdHasMenu)
+        iCmdPosition = 4
+        moCmdGroup.AddSpacer2(iCmdPosition, iCmdMenuTBOption)
 
         'ShowlastPicture
         sCmdCallback = "cmdShowLastPicture"
-        sCmdIconList = "ButtonState"
+        sCmdEnableMethod = "ButtonState"
         'Toolbar change name and hint in the LanguageRes databaase
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdShowLastPicture_Name
         sCmdHint = My.Resources.LanguageRes.cmdShowLastPicture_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdShowLastPicture_ToolTip
 
-        iCmdIconList = 5
-        iCmdID = 4
-        iCmdStyle = 105
+        iCmdPosition = 5
+        iCmdImageIndex = 4
+        iCmdUserID = 105
 
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
 
         ' Spacer
-        iCmdIconList = 6
-        lCmdIndex = moCmdGroup.AddSpacer2(iCmdIconList, iCmdHasMenu)
+        iCmdPosition = 6
+        moCmdGroup.AddSpacer2(iCmdPosition, iCmdMenuTBOption)
 
 
         sCmdCallback = "cmdOptions"
-        sCmdIconList = "ButtonState"
+        sCmdEnableMethod = "ButtonState"
         'Toolbar change name and hint in the LanguageRes databaase
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdPictureProperties_Name
         sCmdHint = My.Resources.LanguageRes.cmdPictureProperties_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdPictureProperties_ToolTip
 
-        iCmdIconList = 7
-        iCmdID = 5
-        iCmdStyle = 106
+        iCmdPosition = 7
+        iCmdImageIndex = 5
+        iCmdUserID = 106
 
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, iCmdHasMenu)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, iCmdMenuTBOption)
 
 
         ' about
         sCmdCallback = "cmdAbout"
-        sCmdIconList = "ButtonStateAbout"
+        sCmdEnableMethod = "ButtonStateAbout"
         'Toolbar change name and hint in the LanguageRes databaase
         'Menu change name and hint in the LanguageRes databaase, tooltip is same
         sCmdName = My.Resources.LanguageRes.cmdAbout_Name
         sCmdHint = My.Resources.LanguageRes.cmdAbout_Hint
         sCmdTooltip = My.Resources.LanguageRes.cmdAbout_ToolTip
 
-        iCmdIconList = 8
-        iCmdID = 6
-        iCmdStyle = 106
+        iCmdPosition = 8
+        iCmdImageIndex = 6
+        iCmdUserID = 106
 
         ' About is added as a menu item only, so it has no toolbar button.
-        lCmdIndex = moCmdGroup.AddCommandItem2(sCmdName, iCmdIconList, sCmdHint, sCmdTooltip, iCmdID, sCmdCallback, sCmdIconList, iCmdStyle, swCommandItemType_e.swMenuItem)
+        moCmdGroup.AddCommandItem2(sCmdName, iCmdPosition, sCmdHint, sCmdTooltip, iCmdImageIndex, sCmdCallback, sCmdEnableMethod, iCmdUserID, swCommandItemType_e.swMenuItem)
 
         moCmdGroup.HasMenu = True
         moCmdGroup.HasToolbar = True
@@ -408,17 +406,16 @@ Public Class SwAddin
         ''''''''''''''''''''''''''''
         sCmdName = My.Application.Info.ProductName + " " + My.Resources.LanguageRes.cmdHelpAdd_Text
 
-        Dim bResult As Boolean
-        Dim iCmdHeader As Integer = 4
-        Dim sModuleName As String = "Help"
-        Dim sHelpString As String = CStr(1)
+        Dim iMenuPosition As Integer = 4
+        Dim sMenuCallback As String = "Help"
+        Dim sMenuEnableMethod As String = "1"
 
         Dim iCount As Integer
         Dim sMenuName As String
         For iCount = 0 To 3
             sMenuName = moSWApp.GetLocalizedMenuName(6)
             ' One help entry per index 0 to 3; RemoveMenus removes the same four entries.
-            bResult = moSWApp.AddMenuItem3(iCount, miSWCookie, sCmdName + "@" + sMenuName, iCmdHeader, sModuleName, sHelpString, "", "")
+            moSWApp.AddMenuItem3(iCount, miSWCookie, sCmdName + "@" + sMenuName, iMenuPosition, sMenuCallback, sMenuEnableMethod, "", "")
 
         Next iCount
 
