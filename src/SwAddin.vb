@@ -570,12 +570,11 @@ Public Class SwAddin
     Sub cmdPreview()
 
         Try
-            Dim bGrow As Boolean
             Dim ldoctype As Integer = moSwModel.GetType
             ' The layout must be saved before DocWindowToPreview resizes the window, or
             ' cmdPreviewToDocWindow has nothing to restore.
             SaveWindowSizes(ldoctype)
-            bGrow = DocWindowToPreview()
+            DocWindowToPreview()
 
         Catch oException As Exception
             MsgBox(oException.Message)
@@ -589,7 +588,7 @@ Public Class SwAddin
         Dim ldoctype As Long = moSwModel.GetType
         For l = 0 To UBound(mavWindowSizes)
             If mavWindowSizes(l, ldoctype, 0) = msModelName Then
-                Dim iPWidth As Long = moSwModel.SetFeatureManagerWidth(CLng(mavWindowSizes(l, ldoctype, 1)))
+                moSwModel.SetFeatureManagerWidth(CLng(mavWindowSizes(l, ldoctype, 1)))
                 moSwModel.ActiveView.FrameState = CLng(mavWindowSizes(l, ldoctype, 2))
                 moSwModel.ActiveView.FrameLeft = CLng(mavWindowSizes(l, ldoctype, 3))
                 moSwModel.ActiveView.FrameTop = CLng(mavWindowSizes(l, ldoctype, 4))
@@ -613,14 +612,14 @@ Public Class SwAddin
 
         Dim bReturnValue As Boolean
         If moSwModel Is Nothing Then Exit Sub
-        Dim iFwidth As Long = moSwModel.GetFeatureManagerWidth
-        Dim iFweiteBreite As Long = moSwModel.ActiveView.FrameWidth
-        Dim iFweiteHoehe As Long = moSwModel.ActiveView.FrameHeight
+        Dim iFeatureManagerWidth As Long = moSwModel.GetFeatureManagerWidth
+        Dim iFrameWidth As Long = moSwModel.ActiveView.FrameWidth
+        Dim iFrameHeight As Long = moSwModel.ActiveView.FrameHeight
 
         ' Drawing area = frame minus FeatureManager pane minus border. Example: frame 1200 x
         ' 800 with a 250 px pane gives 939 x 766, which is logged as the resolution.
-        Dim idrawingwidth As Long = (iFweiteBreite - iFwidth - ConstDocWindowFrameSizeX)
-        Dim idrawingheight As Long = (iFweiteHoehe - ConstDocWindowFrameSizeY)
+        Dim idrawingwidth As Long = (iFrameWidth - iFeatureManagerWidth - ConstDocWindowFrameSizeX)
+        Dim idrawingheight As Long = (iFrameHeight - ConstDocWindowFrameSizeY)
         ' Checked before rendering so that a render is not started when its log entry could
         ' not be written.
         If Not checkLogPath() Then
@@ -630,21 +629,19 @@ Public Class SwAddin
         Dim sRenderDauer As String
         Dim vStartZeit As Object = Now()
         Dim vRenderDauer As Object
-        Dim iDuration As Long
+        Dim iCallBackResult As Long
         If My.Settings.ShowProgressBar = False Then
             bReturnValue = moPhotoWorks.RenderToScreen()
         Else
             ' The progress-bar path renders through the host callback, and a return value of 0
             ' counts as success.
-            iDuration = moSWApp.CallBack("pworks@MiEval", 1, "Render")
-            If iDuration = 0 Then
+            iCallBackResult = moSWApp.CallBack("pworks@MiEval", 1, "Render")
+            If iCallBackResult = 0 Then
                 bReturnValue = True
             Else
                 bReturnValue = False
             End If
         End If
-
-        Dim sLogPath As String
 
         vRenderDauer = Now().Subtract(vStartZeit)
         If bReturnValue = True Then
@@ -654,8 +651,7 @@ Public Class SwAddin
             sRenderDauer = ConvertNumbers(vRenderDauer.Days * 24 + vRenderDauer.Hours) + ":" + ConvertNumbers(vRenderDauer.Minutes) + ":" + ConvertNumbers(vRenderDauer.Seconds)
 
             If My.Settings.LogForRender2Screen = True Then
-                sLogPath = My.Settings.LogFilePathAndName
-                bReturnValue = WriteLog(sLogPath, sRenderDauer, idrawingwidth, idrawingheight, False, vStartZeit)
+                bReturnValue = WriteLog(My.Settings.LogFilePathAndName, sRenderDauer, idrawingwidth, idrawingheight, False, vStartZeit)
             End If
             If My.Settings.ShowRenderFinishMSG = True Then
                 MsgBox(My.Resources.LanguageRes.RenderFinishGood + " " + sRenderDauer)
@@ -676,7 +672,7 @@ Public Class SwAddin
         Dim vRenderDauer As TimeSpan
         Dim bRenderToFileSuccess As Boolean
         Dim bOverWrite As Boolean
-        Dim iDuration As Integer
+        Dim iCallBackResult As Integer
         Dim bRenderFile As Boolean
         Dim bFileExists As Boolean
         Dim sPicturePath As String
@@ -755,7 +751,6 @@ Public Class SwAddin
 
         bOverWrite = My.Settings.OverWriteFile
 
-        iDuration = 5
         ' The timer is restarted here, so the logged duration covers only the render and not
         ' the setup above.
         vStartZeit = Now()
@@ -778,8 +773,8 @@ Public Class SwAddin
                 End If
             End If
             If bRenderFile = True Then
-                iDuration = moSWApp.CallBack("pworks@MiEval", 1, "RenderToFile Render")
-                If iDuration = 0 Then
+                iCallBackResult = moSWApp.CallBack("pworks@MiEval", 1, "RenderToFile Render")
+                If iCallBackResult = 0 Then
                     bRenderToFileSuccess = True
                 Else
                     bRenderToFileSuccess = False
@@ -829,7 +824,7 @@ Public Class SwAddin
 
         Dim dlg As New frmPictureOptions
         dlg.init(moSWApp, moSwModel, msModelNameNoExt, msModelPath, masPWOptNames, mavPWOptValues, moPwOpt)
-        Dim bDlgReturnValue As DialogResult = dlg.ShowDialog
+        dlg.ShowDialog()
         dlg = Nothing
 
     End Sub
@@ -860,12 +855,6 @@ Public Class SwAddin
         'used to save window size before preview and back
         Dim l As Integer
         Dim iIndex As Integer
-        Dim injFWidth As Long = moSwModel.GetFeatureManagerWidth
-        Dim injFrameState As Long = moSwModel.ActiveView.FrameState
-        Dim iFrame_Left As Long = moSwModel.ActiveView.FrameLeft
-        Dim iFrame_Top As Long = moSwModel.ActiveView.FrameTop
-        Dim iFrame_Width As Long = moSwModel.ActiveView.FrameWidth
-        Dim iFrame_Height As Long = moSwModel.ActiveView.FrameHeight
 
         ' Searches the slots for this document type. A matching model is updated in place;
         ' otherwise the first free slot is used. If no slot matches or is free, iIndex stays 0
@@ -897,37 +886,36 @@ Public Class SwAddin
     End Sub
 
     Function DocWindowToPreview() As Boolean
-        Dim iPWidth As Long
-        Dim idoxPixel As Double
-        Dim idoyPixel As Double
+        Dim dPixelX As Double
+        Dim dPixelY As Double
         Dim iMaxSize As Integer
         Dim dAspect As Double
-        Dim dwrPreviewWidth As Integer
-        Dim dwrPreviewHeight As Integer
+        Dim iPreviewWidth As Integer
+        Dim iPreviewHeight As Integer
 
-        idoxPixel = My.Settings.xPixel
-        idoyPixel = My.Settings.yPixel
+        dPixelX = My.Settings.xPixel
+        dPixelY = My.Settings.yPixel
         iMaxSize = My.Settings.MaxPreviewSize
 
         ' The preview keeps the picture's aspect ratio, and the longer side gets
         ' MaxPreviewSize. Example: 1600 x 1200 with max 800 gives 800 x 600; 600 x 900 gives
         ' 533 x 800.
-        dAspect = idoxPixel / idoyPixel
+        dAspect = dPixelX / dPixelY
         If dAspect < 1 Then
-            dwrPreviewWidth = CInt(iMaxSize * dAspect)
-            dwrPreviewHeight = iMaxSize
+            iPreviewWidth = CInt(iMaxSize * dAspect)
+            iPreviewHeight = iMaxSize
         Else
-            dwrPreviewWidth = iMaxSize
-            dwrPreviewHeight = CInt(iMaxSize * 1 / dAspect)
+            iPreviewWidth = iMaxSize
+            iPreviewHeight = CInt(iMaxSize / dAspect)
         End If
         ' The FeatureManager pane is set to zero width, so the whole frame minus the border
         ' shows the model at the preview size.
-        iPWidth = moSwModel.SetFeatureManagerWidth(0)
+        moSwModel.SetFeatureManagerWidth(0)
         moSwModel.ActiveView.FrameState = 0
         moSwModel.ActiveView.FrameLeft = 10
         moSwModel.ActiveView.FrameTop = 20
-        moSwModel.ActiveView.FrameWidth = dwrPreviewWidth + ConstDocWindowFrameSizeX
-        moSwModel.ActiveView.FrameHeight = dwrPreviewHeight + ConstDocWindowFrameSizeY
+        moSwModel.ActiveView.FrameWidth = iPreviewWidth + ConstDocWindowFrameSizeX
+        moSwModel.ActiveView.FrameHeight = iPreviewHeight + ConstDocWindowFrameSizeY
         DocWindowToPreview = True
 
     End Function
