@@ -1016,17 +1016,16 @@ Public Class SwAddin
     Function WriteLog(ByVal sLogPathAndFile As String, ByVal sRenderTime As String, ByVal xPixel As Long, ByVal yPixel As Long, ByVal bToFile As Boolean, ByVal oRenderDateTime As DateTime) As Boolean
 
         Dim vRetry As Object
-        Dim tCurrentTime As DateTime = oRenderDateTime
         Try
-            Dim iSWXEinstellung As Integer
-            Dim iSWXPosition As Integer
-            Dim bSwPositionDone As Boolean
+            Dim iSWXPositionEnglish As Integer
+            Dim iSWXPositionGerman As Integer
+            Dim bMarkerMissing As Boolean
             Dim lInStrReturnValue As Long
-            Dim sHelpFileString As String
-            Dim bExistsError As Boolean
-            Dim oHelpFile As StreamReader
-            Dim saPassLine As String()
-            Dim saoPassLine As String()
+            Dim sLogContent As String
+            Dim bLogExists As Boolean
+            Dim oLogReader As StreamReader
+            Dim saHeaderColumns As String()
+            Dim saRowColumns As String()
             Dim lHeadersFilled As Integer
 
 
@@ -1035,101 +1034,97 @@ Public Class SwAddin
             ' matches.
             If My.Computer.FileSystem.FileExists(sLogPathAndFile) Then
                 'File exists
-                oHelpFile = New StreamReader(sLogPathAndFile)
-                bExistsError = True
-                sHelpFileString = oHelpFile.ReadToEnd
-                oHelpFile.Close()
+                oLogReader = New StreamReader(sLogPathAndFile)
+                bLogExists = True
+                sLogContent = oLogReader.ReadToEnd
+                oLogReader.Close()
                 'Version with "SolidWorksX" required because version without is always able to be searched in version with
                 If My.Resources.LanguageRes.Culture.TwoLetterISOLanguageName = "de" Then
-                    iSWXPosition = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
+                    iSWXPositionGerman = InStr(sLogContent, My.Resources.LanguageRes.VersionSWX)
                     My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("")
-                    iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
+                    iSWXPositionEnglish = InStr(sLogContent, My.Resources.LanguageRes.VersionSWX)
                     My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
                 Else
-                    If My.Resources.LanguageRes.Culture.TwoLetterISOLanguageName <> "de" Then
-                        iSWXEinstellung = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
-                        My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
-                        iSWXPosition = InStr(sHelpFileString, My.Resources.LanguageRes.VersionSWX)
-                        My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("")
-                    End If
+                    iSWXPositionEnglish = InStr(sLogContent, My.Resources.LanguageRes.VersionSWX)
+                    My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("de")
+                    iSWXPositionGerman = InStr(sLogContent, My.Resources.LanguageRes.VersionSWX)
+                    My.Resources.LanguageRes.Culture = New Globalization.CultureInfo("")
                 End If
-                lInStrReturnValue = iSWXEinstellung + iSWXPosition
+                lInStrReturnValue = iSWXPositionEnglish + iSWXPositionGerman
                 ' If the marker is found in neither language, a new header block is written
                 ' below the old rows, after two blank lines.
                 If lInStrReturnValue = 0 Then
-                    bSwPositionDone = True
+                    bMarkerMissing = True
                 End If
             Else
                 ' file does not exists
-                bExistsError = False
+                bLogExists = False
             End If
 
-            ReDim saPassLine(5)
-            ReDim saoPassLine(5)
+            ReDim saHeaderColumns(5)
+            ReDim saRowColumns(5)
 
-            saPassLine(0) = My.Resources.LanguageRes.LogModelName
-            saPassLine(1) = My.Resources.LanguageRes.LogModelPath
-            saPassLine(2) = My.Resources.LanguageRes.LogPicture
-            saPassLine(3) = My.Resources.LanguageRes.LogRenderTime
-            saPassLine(4) = My.Resources.LanguageRes.LogRenderStartDateTime
-            saPassLine(5) = My.Resources.LanguageRes.LogResolution
-            saoPassLine(0) = msModelNameNoExt
-            saoPassLine(1) = msModelPath
+            saHeaderColumns(0) = My.Resources.LanguageRes.LogModelName
+            saHeaderColumns(1) = My.Resources.LanguageRes.LogModelPath
+            saHeaderColumns(2) = My.Resources.LanguageRes.LogPicture
+            saHeaderColumns(3) = My.Resources.LanguageRes.LogRenderTime
+            saHeaderColumns(4) = My.Resources.LanguageRes.LogRenderStartDateTime
+            saHeaderColumns(5) = My.Resources.LanguageRes.LogResolution
+            saRowColumns(0) = msModelNameNoExt
+            saRowColumns(1) = msModelPath
             If bToFile = True Then
-                saoPassLine(2) = "file:///" + My.Settings.LastPicturePath
+                saRowColumns(2) = "file:///" + My.Settings.LastPicturePath
             Else
-                saoPassLine(2) = "Render2Screen"
+                saRowColumns(2) = "Render2Screen"
             End If
-            saoPassLine(3) = sRenderTime
-            saoPassLine(4) = oRenderDateTime.ToShortDateString + " " + oRenderDateTime.ToShortTimeString
-            saoPassLine(5) = xPixel & "x" & yPixel
+            saRowColumns(3) = sRenderTime
+            saRowColumns(4) = oRenderDateTime.ToShortDateString + " " + oRenderDateTime.ToShortTimeString
+            saRowColumns(5) = xPixel & "x" & yPixel
 
             Dim sHeader As String = ""
-            Dim sFromPhotoworksAttributes As String = ""
+            Dim sRow As String = ""
 
             ' Columns are tab separated: the six fixed columns first, then one column per
             ' PhotoWorks option, in the same order in header and row.
-            sHeader = String.Join(vbTab, saPassLine)
+            sHeader = String.Join(vbTab, saHeaderColumns)
 
-            sFromPhotoworksAttributes = String.Join(vbTab, saoPassLine)
+            sRow = String.Join(vbTab, saRowColumns)
 
             ' Copy the attributes read from PhotoWorks
             For lHeadersFilled = 0 To UBound(masPWOptNames)
 
                 sHeader = sHeader + vbTab + masPWOptNames(lHeadersFilled)
-                sFromPhotoworksAttributes = sFromPhotoworksAttributes + vbTab & mavPWOptValues(lHeadersFilled)
+                sRow = sRow + vbTab & mavPWOptValues(lHeadersFilled)
 
             Next lHeadersFilled
             ' Opened in append mode with Unicode encoding, so existing rows are kept, and closed
             ' even when a write fails, so that a retry can open it again.
             Using myLogWrite As New StreamWriter(sLogPathAndFile, True, System.Text.Encoding.Unicode)
 
-                If bExistsError = False Then
+                If bLogExists = False Then
                     'file does not exist
                     myLogWrite.WriteLine(sHeader)
 
                 Else
-                    If bSwPositionDone = True Then
+                    If bMarkerMissing = True Then
                         myLogWrite.WriteLine("")
                         myLogWrite.WriteLine("")
                         myLogWrite.WriteLine(sHeader)
                     End If
                 End If
                 ' Write the data
-                myLogWrite.WriteLine(sFromPhotoworksAttributes)
+                myLogWrite.WriteLine(sRow)
 
             End Using
 
-        Catch Exceptionvar As Exception
-            MsgBox(Exceptionvar.Message)
+        Catch ex As Exception
+            MsgBox(ex.Message)
             ' Only IOException offers a retry. Retry calls WriteLog again with the same start
             ' time, so the row still shows when the render began.
-            If TypeOf (Exceptionvar) Is System.IO.IOException Then
+            If TypeOf ex Is System.IO.IOException Then
                 vRetry = MsgBox(My.Resources.LanguageRes.Failure_WriteLogRetry, MsgBoxStyle.RetryCancel)
                 If vRetry = MsgBoxResult.Retry Then
-                    Dim bSubWriteLog As Boolean
-                    bSubWriteLog = WriteLog(sLogPathAndFile, sRenderTime, xPixel, yPixel, bToFile, tCurrentTime)
-                    Return bSubWriteLog
+                    Return WriteLog(sLogPathAndFile, sRenderTime, xPixel, yPixel, bToFile, oRenderDateTime)
                 End If
             End If
 
