@@ -10,10 +10,10 @@ Public Class diaAddResolution
 
             DialogResult = DialogResult.OK
 
-            Dim strResolution As Long = CLng(txtAddResolution.Text)
+            Dim lResolution As Long = CLng(txtAddResolution.Text)
 
-            If Not My.Settings.Resolution.Contains(strResolution) Then
-                My.Settings.Resolution.Add(strResolution)
+            If Not My.Settings.Resolution.Contains(lResolution) Then
+                My.Settings.Resolution.Add(lResolution)
             End If
 
             Me.Close()
