@@ -37,7 +37,6 @@ Public Class frmPictureOptions
     Private Sub UpdateResolution()
         'Updates the drop down box for the picture resolutions
         'Check if something is marked
-        Dim iIndex As Integer
         Dim bValueSelected As Boolean = False
         Dim lPreviewSize As Long
         Dim lXPixel As Long
@@ -60,9 +59,9 @@ Public Class frmPictureOptions
         ' Each resolution goes into all three lists. The combos have Sorted set, which orders by
         ' text, so 1024 is listed before 640 despite the numeric Sort above.
         For Each lResolution As Long In My.Settings.Resolution
-            iIndex = cmbXPixel.Items.Add(lResolution)
-            iIndex = cmbYPixel.Items.Add(lResolution)
-            iIndex = cmbPreviewSize.Items.Add(lResolution)
+            cmbXPixel.Items.Add(lResolution)
+            cmbYPixel.Items.Add(lResolution)
+            cmbPreviewSize.Items.Add(lResolution)
         Next
 
         If bValueSelected Then
@@ -347,7 +346,7 @@ Public Class frmPictureOptions
         End Try
     End Sub
 
-    Function ConvertStringToVartype(ByVal aString) As Object
+    Function ConvertStringToVartype(ByVal avRows) As Object
         'This function converts a string into a variant of a specific type
         Dim avReturnVar(54)
         Dim bFormerVer As Boolean = False
@@ -358,15 +357,15 @@ Public Class frmPictureOptions
             Dim nType As TypeCode
             Dim sValue As String
             sSeparator = ";"
-            For i = 1 To UBound(aString)
-                If aString(i) IsNot Nothing Then 'Avoid the crash when reading a PWXOPT file with less entries or less characters per entry
+            For i = 1 To UBound(avRows)
+                If avRows(i) IsNot Nothing Then 'Avoid the crash when reading a PWXOPT file with less entries or less characters per entry
                     'Check the annotated type inside the string
-                    lPos = InStr(aString(i), sSeparator) 'Position of the separator
+                    lPos = InStr(avRows(i), sSeparator) 'Position of the separator
                     ' A line without ";" gives lPos 0, and Left with length -1 raises. The catch
                     ' then shows the message and the function returns Nothing instead of an array.
-                    nType = CInt(Strings.Left(aString(i), lPos - 1))
+                    nType = CInt(Strings.Left(avRows(i), lPos - 1))
                     'Calc real datetype
-                    sValue = Strings.Right(aString(i), Len(aString(i)) - lPos)
+                    sValue = Strings.Right(avRows(i), Len(avRows(i)) - lPos)
                     'Convert string to value type
                     Select Case nType
                         Case TypeCode.Boolean
@@ -499,11 +498,8 @@ Public Class frmPictureOptions
 
         'pictureFormat
         cmbPictureFormat.Items.Clear()
-        i = 0
-        ' i counts along with the For Each, so each format is added once in its stored order.
         For Each sFormat In My.Settings.RenderFileFormats
-            cmbPictureFormat.Items.Add(My.Settings.RenderFileFormats(i))
-            i = i + 1
+            cmbPictureFormat.Items.Add(sFormat)
         Next
         'select the actual file format
         sFormat = My.Settings.RenderFileFormat
@@ -696,8 +692,8 @@ Public Class frmPictureOptions
             DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
 
             ' make account of both - 1 because the first row is empty
-            Dim dCellName As DataGridViewTextBoxCell
-            Dim dCellValue As DataGridViewTextBoxCell
+            Dim oCellName As DataGridViewTextBoxCell
+            Dim oCellValue As DataGridViewTextBoxCell
             Dim sCellName As String
             Dim vCellValue As Object
 
@@ -706,21 +702,21 @@ Public Class frmPictureOptions
             For iRows = 1 To UBound(masPWOptNames)
                 'pick up the next element of the lists
                 sCellName = masPWOptNames(iRows)
-                dCellName = New DataGridViewTextBoxCell
-                dCellName.Value = sCellName
+                oCellName = New DataGridViewTextBoxCell
+                oCellName.Value = sCellName
 
                 vCellValue = avPwOptValues(iRows)
-                dCellValue = New DataGridViewTextBoxCell
-                dCellValue.Value = vCellValue
+                oCellValue = New DataGridViewTextBoxCell
+                oCellValue.Value = vCellValue
 
                 ' If it is a seperation line, change the color to highlight it
                 If iRows = 3 Or iRows = 16 Or iRows = 26 Or iRows = 33 Or iRows = 53 Then
-                    dCellName.Style.BackColor = Drawing.Color.LightGray
-                    dCellValue.Style.BackColor = Drawing.Color.LightGray
+                    oCellName.Style.BackColor = Drawing.Color.LightGray
+                    oCellValue.Style.BackColor = Drawing.Color.LightGray
                 End If
 
-                DataGridView1(0, iRows - 1) = dCellName
-                DataGridView1(1, iRows - 1) = dCellValue
+                DataGridView1(0, iRows - 1) = oCellName
+                DataGridView1(1, iRows - 1) = oCellValue
             Next
 
             ' Reached only when no exception occurred; otherwise the function returns False after
@@ -760,7 +756,7 @@ Public Class frmPictureOptions
                         ' header matches option i. Values are formatted with the current culture,
                         ' which CDbl reads back the same way.
                         Dim tc As TypeCode = Type.GetTypeCode(mavPWOptValues(lCount).GetType())
-                        sr.WriteLine(((tc).GetHashCode() & ";") & mavPWOptValues(lCount))
+                        sr.WriteLine(CInt(tc) & ";" & mavPWOptValues(lCount))
                     Next
                     sr.Close()
                 End If
@@ -775,14 +771,14 @@ Public Class frmPictureOptions
     Private Sub cmdLoadPWOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadPWOptions.Click
         Dim avPWOptions(54)
         Dim avFileRows(54)
-        Dim avWithOutDecimalSeparator(54)
+        Dim avRowsInCurrentOrder(54)
         Try
             'Reads file
             Dim sExt As String
             Dim sFile As String
             Dim lCount As Integer
-            Dim lPosDecimalSeparator1 As Integer
-            Dim lPosDecimalSeparator2 As Integer
+            Dim lPosOldVersion10 As Integer
+            Dim lPosOldVersion09 As Integer
 
             Dim sText As String
 
@@ -828,18 +824,18 @@ Public Class frmPictureOptions
 
                 'Test for old files and convert them to the new format
                 'the seperation lines were and are not in the pwxopt-file
-                lPosDecimalSeparator1 = InStr(avFileRows(0), ":1.0")
-                lPosDecimalSeparator2 = InStr(avFileRows(0), ":0.9")
-                If lPosDecimalSeparator1 + lPosDecimalSeparator2 <> 0 Then
+                lPosOldVersion10 = InStr(avFileRows(0), ":1.0")
+                lPosOldVersion09 = InStr(avFileRows(0), ":0.9")
+                If lPosOldVersion10 + lPosOldVersion09 <> 0 Then
                     'An old version entry was found
                     'the lines are mapped to the current order
                     For lCount = 0 To UBound(avFileRows)
                         ' Each slot of the current order takes its text from the old line number,
                         ' so the result can go to ConvertStringToVartype unchanged.
-                        avWithOutDecimalSeparator(lCount) = avFileRows(ConvertOldPwxoptFileLines(lCount))
+                        avRowsInCurrentOrder(lCount) = avFileRows(ConvertOldPwxoptFileLines(lCount))
                     Next
                     'convert to variant types
-                    avPWOptions = ConvertStringToVartype(avWithOutDecimalSeparator)
+                    avPWOptions = ConvertStringToVartype(avRowsInCurrentOrder)
                 Else
                     avPWOptions = ConvertStringToVartype(avFileRows)
                 End If
@@ -1032,13 +1028,9 @@ Public Class frmPictureOptions
     End Sub
 
 
-#Region "order constructor to bottom"
-    'Standard constructor is at the bottom
     Public Sub New()
         MyBase.New()
         InitializeComponent()
     End Sub
-
-#End Region
 
 End Class
