@@ -331,7 +331,6 @@ Public Class frmPictureOptions
     ''' are shown instead of thrown, so the form still loads when reading fails.
     ''' </summary>
     Public Sub RefreshPWOptionsInList()
-        Dim bOk As Boolean
         Dim oPwOptOut As New PwOptions
         Try
             'Load pw options from PW into structure
@@ -340,7 +339,7 @@ Public Class frmPictureOptions
             oPwOptOut.ReadPWOptionsFromPW()
 
             'Output PW settings in window
-            bOk = PWOptionsOutputInList(masPWOptNames, mavPWOptValues)
+            PWOptionsOutputInList(masPWOptNames, mavPWOptValues)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
